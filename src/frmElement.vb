@@ -216,6 +216,10 @@ Public Class frmElement
         Local_GetElementFromPoint(e.MousePosition)
     End Sub
 
+    Private Sub CurrentDocument_MouseMove(ByVal sender As Object, ByVal e As HtmlElementEventArgs)
+        MousePoint = e.MousePosition
+    End Sub
+
     Private Sub CurrentDocument_MouseLeave(ByVal sender As Object, ByVal e As HtmlElementEventArgs) Handles CurrentDocument.MouseLeave
         If Ele Is Nothing = False Then
             SG.RemoveStyle("border")
