@@ -182,7 +182,7 @@ Public Class frmBrowser
         Dim links As New ArrayList
 
         ' Throws if the address bar does not hold an absolute URI.
-        analytics.Domain = (New Uri(tsbURL.Text)).Host
+        analytics.Domain = (New Uri(tsbURL.Text)).AbsoluteUri
         lvInfo.Items.Clear()
 
         links = analytics.Tag_Ahref()

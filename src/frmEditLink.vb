@@ -121,8 +121,16 @@ Public Class frmEditLink
 
         Local_Analize()
     End Sub
+    ''' <summary>
+    ''' Lists the meta tags of the page HTML by name and value, as frmNew's Meta list does.
+    ''' </summary>
     Private Sub Local_Analize()
-
+        Dim list_meta As String(,) = New MyHtmlAgilityPack(rtbHTML.Text).Tag_Meta_Full()
+        lvMain.Items.Clear()
+        For i = 0 To list_meta.GetUpperBound(1)
+            lvMain.Items.Add(list_meta(0, i)).SubItems.Add(list_meta(1, i))
+        Next
+        tcMain.SelectedTab = tpMeta
     End Sub
 
 End Class

@@ -42,6 +42,10 @@ Partial Class frmMain
         Me.mnuLogSaveToLogFile = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
         Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuTools = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuWebBrowser = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuElementInspector = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuXPathTester = New System.Windows.Forms.ToolStripMenuItem()
         Me.tsMain = New System.Windows.Forms.ToolStrip()
         Me.tsbNew = New System.Windows.Forms.ToolStripButton()
         Me.tsbStart = New System.Windows.Forms.ToolStripButton()
@@ -69,7 +73,7 @@ Partial Class frmMain
         '
         'msMain
         '
-        Me.msMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFile})
+        Me.msMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFile, Me.mnuTools})
         Me.msMain.Location = New System.Drawing.Point(0, 0)
         Me.msMain.Name = "msMain"
         Me.msMain.Size = New System.Drawing.Size(799, 24)
@@ -82,6 +86,31 @@ Partial Class frmMain
         Me.mnuFile.Name = "mnuFile"
         Me.mnuFile.Size = New System.Drawing.Size(37, 20)
         Me.mnuFile.Text = "&File"
+        '
+        'mnuTools
+        '
+        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuWebBrowser, Me.mnuElementInspector, Me.mnuXPathTester})
+        Me.mnuTools.Name = "mnuTools"
+        Me.mnuTools.Size = New System.Drawing.Size(48, 20)
+        Me.mnuTools.Text = "&Tools"
+        '
+        'mnuWebBrowser
+        '
+        Me.mnuWebBrowser.Name = "mnuWebBrowser"
+        Me.mnuWebBrowser.Size = New System.Drawing.Size(190, 22)
+        Me.mnuWebBrowser.Text = "&Web Browser"
+        '
+        'mnuElementInspector
+        '
+        Me.mnuElementInspector.Name = "mnuElementInspector"
+        Me.mnuElementInspector.Size = New System.Drawing.Size(190, 22)
+        Me.mnuElementInspector.Text = "&Element Inspector"
+        '
+        'mnuXPathTester
+        '
+        Me.mnuXPathTester.Name = "mnuXPathTester"
+        Me.mnuXPathTester.Size = New System.Drawing.Size(190, 22)
+        Me.mnuXPathTester.Text = "&XPath Tester"
         '
         'mnuNewProject
         '
@@ -383,5 +412,9 @@ Partial Class frmMain
     Friend WithEvents mnuEmptyProject As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDeleteProject As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSettings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTools As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuWebBrowser As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuElementInspector As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuXPathTester As System.Windows.Forms.ToolStripMenuItem
 
 End Class

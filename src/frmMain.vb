@@ -383,6 +383,22 @@ Public Class frmMain
         Local_DeleteProject()
     End Sub
 
+    Private Sub mnuWebBrowser_Click(sender As System.Object, e As System.EventArgs) Handles mnuWebBrowser.Click
+        Local_Show_Tool(New frmBrowser)
+    End Sub
+
+    Private Sub mnuElementInspector_Click(sender As System.Object, e As System.EventArgs) Handles mnuElementInspector.Click
+        Local_Show_Tool(New frmElement)
+    End Sub
+
+    Private Sub mnuXPathTester_Click(sender As System.Object, e As System.EventArgs) Handles mnuXPathTester.Click
+        Local_Show_Tool(New frmXPathTester)
+    End Sub
+
+    Private Sub Local_Show_Tool(ByVal Tool As Form)
+        Tool.Show()
+    End Sub
+
     Private Sub mnuSettings_Click(sender As System.Object, e As System.EventArgs) Handles mnuSettings.Click
         Dim frm As New frmSetting
         ' The list is reloaded only when the settings dialog returns OK.
