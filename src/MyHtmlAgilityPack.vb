@@ -493,7 +493,7 @@ Public Class MyHtmlAgilityPack
         Get
             If _domain.Length > 0 Then
                 Dim uri As Uri = New Uri(_domain)
-                _domain = uri.Host
+                _domain = uri.Authority
                 If uri.Scheme = Uri.UriSchemeHttp Then
                     _domain = "http://" & _domain
                 ElseIf uri.Scheme = Uri.UriSchemeHttps Then

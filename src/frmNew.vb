@@ -263,7 +263,7 @@ Public Class frmNew
                 Dim xPath_Name As String = lvItem.SubItems(0).Text
                 Dim xPath_Value As String = lvItem.SubItems(1).Text
                 Dim xPath_Value_Remove As String = lvItem.SubItems(2).Text
-                Dim xPath_Result_Is_Html As Boolean = IIf(lvItem.SubItems(3).Text = "1", True, False)
+                Dim xPath_Result_Is_Html As Boolean = IIf(lvItem.SubItems(3).Text = "1" Or lvItem.SubItems(3).Text = "True", True, False)
                 Dim xPath_Order As String = lvItem.SubItems(4).Text
                 Dim xPath_Begin As String = lvItem.SubItems(5).Text
                 Dim xPath_End As String = lvItem.SubItems(6).Text

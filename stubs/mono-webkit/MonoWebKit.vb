@@ -45,6 +45,8 @@ Namespace Mono.WebKit
         Public Position As Integer = -1
         Public Handlers As New Dictionary(Of String, [Delegate])
         Public UI As SynchronizationContext
+        ' Counts the loads begun; only the latest one is shown when it finishes.
+        Private Serial As Integer
         Public Const Blank As String = "<html><head></head><body></body></html>"
 
         Public Sub Raise(ByVal Name As String, ByVal Args As EventArgs)
@@ -53,15 +55,20 @@ Namespace Mono.WebKit
         End Sub
 
         ''' <summary>
-        ''' LoadStarted at once (the control is then Loading), the rest later on the UI thread.
+        ''' LoadStarted at once (the control is then Loading), the rest later on the UI thread. The text
+        ''' is kept at once, so that a Reload before the load finishes shows it again.
         ''' </summary>
         Public Sub Show(ByVal Address As String, ByVal Text As String)
+            Url = Address
+            Html = Text
             Raise("LoadStarted", New WB.LoadStartedEventArgs(Address, ""))
-            Finish(Address, Text)
+            Serial += 1
+            Finish(Address, Text, Serial)
         End Sub
 
-        Private Sub Finish(ByVal Address As String, ByVal Text As String)
+        Private Sub Finish(ByVal Address As String, ByVal Text As String, ByVal Load As Integer)
             Dim Done As SendOrPostCallback = Sub(o)
+                                                 If Load <> Serial Then Return
                                                  Url = Address
                                                  Html = Text
                                                  Raise("LoadCommited", New WB.LoadCommitedEventArgs(Address))
@@ -81,6 +88,8 @@ Namespace Mono.WebKit
                 Position = History.Count - 1
             End If
             Raise("LoadStarted", New WB.LoadStartedEventArgs(Address, ""))
+            Serial += 1
+            Dim Load As Integer = Serial
             ThreadPool.QueueUserWorkItem(Sub(o)
                                              Dim Text As String = Blank
                                              Try
@@ -93,7 +102,7 @@ Namespace Mono.WebKit
                                              Catch ex As Exception
                                                  Text = "<html><head><title>Error</title></head><body>" & WebUtility.HtmlEncode(ex.Message) & "</body></html>"
                                              End Try
-                                             Finish(Address, Text)
+                                             Finish(Address, Text, Load)
                                          End Sub)
         End Sub
 
