@@ -671,8 +671,13 @@ Partial Public Class frmCrawl
 
     ''' <summary>
     ''' ControlDisplay 0 adds a row to the list. Any other value only replaces the status bar text.
+    ''' Called from the worker, it runs on the UI thread: Mono hangs when the list scrolls from another thread.
     ''' </summary>
     Private Sub Thread_Info(info As String, Optional status As String = "", Optional date_info As String = "", Optional ControlDisplay As Integer = 0, Optional TagId As String = "")
+        If InvokeRequired Then
+            Invoke(New Action(Of String, String, String, Integer, String)(AddressOf Thread_Info), info, status, date_info, ControlDisplay, TagId)
+            Return
+        End If
         If date_info.Length = 0 Then
             date_info = CDate(Now).ToString
         End If
