@@ -172,9 +172,13 @@ Namespace Mono.WebKit
             Select Case Kind & "." & Name
                 Case "browser.Load"
                     State.UI = If(SynchronizationContext.Current, New System.Windows.Forms.WindowsFormsSynchronizationContext())
-                    ' Mono's WebBrowser.DocumentTitle stays "" until Document was read once per page.
+                    ' Mono's WebBrowser.DocumentTitle stays "" until Document was read once per page, and
+                    ' the control never raises DocumentTitleChanged itself: do both when a page completes.
                     Dim Host As System.Windows.Forms.WebBrowser = TryCast(System.Windows.Forms.Control.FromHandle(CType(Args(0), IntPtr)), System.Windows.Forms.WebBrowser)
-                    If Host IsNot Nothing Then AddHandler Host.DocumentCompleted, Sub(o, e) Host.Document.GetHashCode()
+                    If Host IsNot Nothing Then AddHandler Host.DocumentCompleted, Sub(o, e)
+                                                                                     Host.Document.GetHashCode()
+                                                                                     GetType(System.Windows.Forms.WebBrowser).GetMethod("OnDocumentTitleChanged", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Host, {EventArgs.Empty})
+                                                                                 End Sub
                     Return True
                 Case "browser.get_Initialized" : Return True
                 Case "browser.get_Document", "window.get_Document" : Return Child("document")
