@@ -70,6 +70,12 @@ Public Class frmElement
         If CurrentDocument IsNot Nothing Then AddHandler CurrentDocument.MouseMove, AddressOf CurrentDocument_MouseMove
         Dim MYH As New MyHtmlAgilityPack(_html)
         _text = MYH.Convert("")
+        ' The Formated view lists each tag with its attributes, as frmNew's All Tags list does.
+        Dim Tags As String(,) = MYH.Tag_All_Full(True)
+        _format = ""
+        For i As Integer = 0 To Tags.GetUpperBound(1)
+            _format &= Tags(0, i) & " " & Tags(1, i) & vbCrLf
+        Next
         ' The caption doubles as state: Navigated sets "Stop" and completion sets "Refresh", and
         ' tsbRefresh_Click compares it. Changing either caption breaks Stop.
         tsbRefresh.Text = "Refresh"

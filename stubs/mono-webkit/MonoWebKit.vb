@@ -72,7 +72,7 @@ Namespace Mono.WebKit
                                                  Url = Address
                                                  Html = Text
                                                  Raise("LoadCommited", New WB.LoadCommitedEventArgs(Address))
-                                                 Raise("ProgressChanged", New WB.ProgressChangedEventArgs(1, 1))
+                                                 Raise("ProgressChanged", New WB.ProgressChangedEventArgs(100, 100))
                                                  Raise("LoadFinished", New WB.LoadFinishedEventArgs(Address))
                                              End Sub
             If UI IsNot Nothing Then UI.Post(Done, Nothing) Else ThreadPool.QueueUserWorkItem(Sub(o) Done(o))
@@ -173,11 +173,14 @@ Namespace Mono.WebKit
                 Case "browser.Load"
                     State.UI = If(SynchronizationContext.Current, New System.Windows.Forms.WindowsFormsSynchronizationContext())
                     ' Mono's WebBrowser.DocumentTitle stays "" until Document was read once per page, and
-                    ' the control never raises DocumentTitleChanged itself: do both when a page completes.
+                    ' the control never raises DocumentTitleChanged, CanGoBackChanged or
+                    ' CanGoForwardChanged itself: do that when a page completes.
                     Dim Host As System.Windows.Forms.WebBrowser = TryCast(System.Windows.Forms.Control.FromHandle(CType(Args(0), IntPtr)), System.Windows.Forms.WebBrowser)
                     If Host IsNot Nothing Then AddHandler Host.DocumentCompleted, Sub(o, e)
                                                                                      Host.Document.GetHashCode()
-                                                                                     GetType(System.Windows.Forms.WebBrowser).GetMethod("OnDocumentTitleChanged", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Host, {EventArgs.Empty})
+                                                                                     For Each Changed As String In {"OnDocumentTitleChanged", "OnCanGoBackChanged", "OnCanGoForwardChanged"}
+                                                                                         GetType(System.Windows.Forms.WebBrowser).GetMethod(Changed, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Host, {EventArgs.Empty})
+                                                                                     Next
                                                                                  End Sub
                     Return True
                 Case "browser.get_Initialized" : Return True
