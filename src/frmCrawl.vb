@@ -483,7 +483,8 @@ Partial Public Class frmCrawl
 
                                 get_text = html.Get_Text_From_xPath(xp.value, xp.ishtml)
 
-                                If get_text.Length > 0 Then
+                                ' The result ends in a line break even when the path matched nothing.
+                                If get_text.Trim.Length > 0 Then
                                     ' The removal filter runs on a new parser built from the
                                     ' extracted fragment, not on the whole page.
                                     If xp.value_remove.Length > 0 Then
