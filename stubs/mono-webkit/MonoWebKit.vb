@@ -213,7 +213,9 @@ Namespace Mono.WebKit
                     State.Go(State.History(State.Position), False)
                     Return True
                 Case "navigation.Reload"
-                    If State.Url = "about:blank" Then State.Show(State.Url, State.Html) Else State.Go(State.Url, False)
+                    ' Mono's control also reloads whenever its form is enabled again (after every modal
+                    ' dialog); a page given as text is left as it is shown.
+                    If State.Url <> "about:blank" Then State.Go(State.Url, False)
                 Case "navigation.Home" : State.Go("about:blank", True)
             End Select
             Return Nothing
