@@ -55,8 +55,8 @@ Namespace Mono.WebKit
         End Sub
 
         ''' <summary>
-        ''' LoadStarted at once (the control is then Loading), the rest later on the UI thread. The text
-        ''' is kept at once, so that a Reload before the load finishes shows it again.
+        ''' LoadStarted at once (the control is then Loading), the rest later on the UI thread. The
+        ''' address is kept at once, so that a Reload right after it does not fetch the page before.
         ''' </summary>
         Public Sub Show(ByVal Address As String, ByVal Text As String)
             Url = Address
