@@ -20,15 +20,21 @@ Public Class CrawlTests
         Return frm.lvMain.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & " | " & i.SubItems(1).Text).ToArray
     End Function
 
+    ''' <summary>
+    ''' A fresh database with the site's project, and its crawl window after Start.
+    ''' </summary>
+    Private Function Started_Crawl(ByVal site As TestSite) As frmCrawl
+        TestDb.Fresh()
+        Dim frm As New frmCrawl With {.Site_ID = Site_With_Pages(site).ToString}
+        frm.Show()
+        frm.tsbStartStop.PerformClick()
+        Return frm
+    End Function
+
     <Fact>
     Public Sub Crawl_follows_the_rules_and_saves_each_page()
-        TestDb.Fresh()
         Using site As New TestSite
-            Dim id As Integer = Site_With_Pages(site)
-            Using frm As New frmCrawl
-                frm.Site_ID = id.ToString
-                frm.Show()
-                frm.tsbStartStop.PerformClick()
+            Using frm As frmCrawl = Started_Crawl(site)
                 Assert.Equal("Stop", frm.tsbStartStop.Text)
                 Assert.True(UI.WaitFor(Function() frm.lvMain.Items.Count > 0 AndAlso frm.lvMain.Items(frm.lvMain.Items.Count - 1).Text = "Done!"))
                 Assert.Equal("Start", frm.tsbStartStop.Text)
@@ -51,13 +57,8 @@ Public Class CrawlTests
 
     <Fact>
     Public Sub Stop_cancels_at_the_next_page()
-        TestDb.Fresh()
         Using site As New TestSite
-            Dim id As Integer = Site_With_Pages(site)
-            Using frm As New frmCrawl
-                frm.Site_ID = id.ToString
-                frm.Show()
-                frm.tsbStartStop.PerformClick()
+            Using frm As frmCrawl = Started_Crawl(site)
                 frm.tsbStartStop.PerformClick()
                 Assert.Equal("Start", frm.tsbStartStop.Text)
                 Assert.True(UI.WaitFor(Function() Rows(frm).Contains("Canceled! | ")))
