@@ -15,7 +15,7 @@ Public Class BrowseTests
         For Each page As String In {"a", "b", "c"}
             Dim link As Integer = TestDb.Insert("INSERT INTO links (site_id, url, size, md5sum, level, crawl, indexdate, link_iscontent, content_type, status_code, status) " &
                                                 "VALUES (@p0, @p1, 0.5, 'abc', 1, 1, NOW(), 1, 'text/html', 200, 'OK')", site, "http://site.test/" & page & ".html")
-            Database.Db_Query("INSERT INTO links_html (link_id, site_id, html) VALUES (" & link & ", " & site & ", '<html><head><meta name=""description"" content=""Page " & page & """></head><body>" & page & "</body></html>')")
+            TestDb.Insert("INSERT INTO links_html (link_id, site_id, html) VALUES (@p0, @p1, @p2)", link, site, "<html><head><meta name=""description"" content=""Page " & page & """></head><body>" & page & "</body></html>")
             TestDb.Insert("INSERT INTO links_xpath (site_id, link_id, xpath_id, xpath_result) VALUES (@p0, @p1, @p2, @p3)", site, link, rule("title"), "Title " & page)
             TestDb.Insert("INSERT INTO links_xpath (site_id, link_id, xpath_id, xpath_result) VALUES (@p0, @p1, @p2, @p3)", site, link, rule("body"), "<p>Body of " & page & "</p>")
         Next
@@ -29,7 +29,7 @@ Public Class BrowseTests
     <Fact>
     Public Sub Browse_lists_searches_sorts_limits_and_deletes()
         Dim site As Integer = Crawled_Site()
-        Database.Db_Query("INSERT INTO links (site_id, url, crawl) VALUES (" & site & ", 'http://site.test/none.html', 1)")
+        TestDb.Insert("INSERT INTO links (site_id, url, crawl) VALUES (@p0, 'http://site.test/none.html', 1)", site)
         Using frm As New frmBrowseRecord
             frm.Site_Id = site.ToString
             frm.Show()
@@ -50,7 +50,7 @@ Public Class BrowseTests
             Assert.Empty(Urls(frm))
         End Using
         Assert.Equal(0, Database.Db_Reccount("SELECT COUNT(*) FROM links_html h JOIN links l ON l.link_id = h.link_id WHERE l.url LIKE '%b.html'"))
-        Assert.Equal(3, Database.Db_Reccount("SELECT COUNT(*) FROM links WHERE site_id=" & site))
+        Assert.Equal({"3"}, TestDb.Column("SELECT COUNT(*) FROM links WHERE site_id=@p0", site))
     End Sub
 
     <Fact>
@@ -75,7 +75,7 @@ Public Class BrowseTests
         Dim site As Integer = Crawled_Site()
         Dim link As String = Database.Db_Get_Record_Single("SELECT link_id FROM links WHERE url LIKE '%c.html'")
         For Each r As String() In {New String() {"cover", "http://site.test/c.png"}, New String() {"movie", "https://www.youtube.com/watch?v=abcdefghijk"}}
-            Database.Db_Query("INSERT INTO links_xpath (site_id, link_id, xpath_id, xpath_result) SELECT site_id, " & link & ", xpath_id, '" & r(1) & "' FROM sites_xpath WHERE xpath_name='" & r(0) & "'")
+            TestDb.Insert("INSERT INTO links_xpath (site_id, link_id, xpath_id, xpath_result) SELECT site_id, @p0, xpath_id, @p1 FROM sites_xpath WHERE xpath_name=@p2", link, r(1), r(0))
         Next
         Using frm As New frmContent
             frm.Link_ID = link
@@ -89,7 +89,7 @@ Public Class BrowseTests
     <Fact>
     Public Sub Empty_keeps_the_project_and_Delete_removes_it()
         Dim site As Integer = Crawled_Site()
-        Dim Count As Func(Of String, Integer) = Function(t) Database.Db_Reccount("SELECT COUNT(*) FROM " & t & " WHERE site_id=" & site)
+        Dim Count As Func(Of String, Integer) = Function(t) CInt(TestDb.Column("SELECT COUNT(*) FROM " & t & " WHERE site_id=@p0", site)(0))
         Using frm As New frmMain
             frm.Show()
             frm.lvMain.Items(0).Selected = True

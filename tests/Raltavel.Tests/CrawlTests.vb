@@ -11,8 +11,8 @@ Public Class CrawlTests
         Database.Db_Query("INSERT INTO unlink (word) VALUES ('/ads/')")
         Dim id As Integer = TestDb.Insert("INSERT INTO sites (url, title, spider_depth, required, disallowed, can_leave_domain, save_to_folder, max_file_count, sample_html, document_type) " &
                                           "VALUES (@p0, 'Test', 2, '', 'private', 0, '', 0, '', 0)", site.Root & "index.html")
-        Database.Db_Query("INSERT INTO sites_xpath (site_id, xpath_name, xpath_value, xpath_value_remove, xpath_result_is_html, xpath_order) VALUES " &
-                          "(" & id & ", 'title', '//h1', '', 0, 1), (" & id & ", 'body', '//div[@class=""c""]', '', 1, 2)")
+        TestDb.Insert("INSERT INTO sites_xpath (site_id, xpath_name, xpath_value, xpath_value_remove, xpath_result_is_html, xpath_order) VALUES " &
+                      "(@p0, 'title', '//h1', '', 0, 1), (@p0, 'body', '//div[@class=""c""]', '', 1, 2)", id)
         Return id
     End Function
 
@@ -45,7 +45,7 @@ Public Class CrawlTests
                 Assert.Contains("Checking URL: " & site.Root & "ads/b.html | Banned by word in table unlink - /ads/", list)
             End Using
             Assert.Equal({"index.html 0", "p1.html 1", "sub/p2.html 1", "sub/p3.html 2"},
-                         Database.Db_Get_Record("SELECT CONCAT(SUBSTRING(url, " & site.Root.Length + 1 & "), ' ', level) FROM links WHERE crawl=1 AND status_code=200 AND content_type LIKE 'text/html%' ORDER BY url"))
+                         TestDb.Column("SELECT CONCAT(SUBSTRING(url, @p0), ' ', level) FROM links WHERE crawl=1 AND status_code=200 AND content_type LIKE 'text/html%' ORDER BY url", site.Root.Length + 1))
             Assert.Equal(0, Database.Db_Reccount("SELECT COUNT(*) FROM links WHERE crawl=0"))
             Assert.Equal(4, Database.Db_Reccount("SELECT COUNT(*) FROM links_html WHERE html LIKE '%<h1>%'"))
             Assert.Equal("Page two" & vbCrLf & "|<p>Two text</p>" & vbCrLf, Database.Db_Get_Record_Single("SELECT GROUP_CONCAT(xpath_result ORDER BY xpath_id SEPARATOR '|') FROM links_xpath x JOIN links l ON l.link_id = x.link_id WHERE l.url LIKE '%p2.html' GROUP BY x.link_id"))

@@ -23,18 +23,39 @@ Public Module TestDb
         Return cn
     End Function
 
-    Public Function Scalar(ByVal Sql As String) As String
-        Return Database.Db_Get_Record_Single(Sql)
-    End Function
-
-    Public Function Insert(ByVal Sql As String, ParamArray Values As Object()) As Integer
+    Private Function Command(ByVal Values As Object()) As MySqlCommand
         Dim cmd As New MySqlCommand
         For i As Integer = 0 To Values.Length - 1
             cmd.Parameters.AddWithValue("@p" & i, Values(i))
         Next
+        Return cmd
+    End Function
+
+    ''' <summary>
+    ''' Runs Sql with the values as @p0, @p1...; returns the new row's id.
+    ''' </summary>
+    Public Function Insert(ByVal Sql As String, ParamArray Values As Object()) As Integer
         Dim id As Integer
-        Database.Db_Query_Cmd(Sql, cmd, "", True, id)
+        Database.Db_Query_Cmd(Sql, Command(Values), "", True, id)
         Return id
+    End Function
+
+    ''' <summary>
+    ''' The first column of each row that Sql finds, with the values as @p0, @p1...
+    ''' </summary>
+    Public Function Column(ByVal Sql As String, ParamArray Values As Object()) As String()
+        Dim rows As New List(Of String)
+        Using cn As New MySqlConnection(Global.Raltavel.My.Settings.ConnectionString), cmd As MySqlCommand = Command(Values)
+            cn.Open()
+            cmd.Connection = cn
+            cmd.CommandText = Sql
+            Using reader As MySqlDataReader = cmd.ExecuteReader()
+                While reader.Read()
+                    rows.Add(reader(0).ToString)
+                End While
+            End Using
+        End Using
+        Return rows.ToArray
     End Function
 End Module
 

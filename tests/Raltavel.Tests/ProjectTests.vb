@@ -119,7 +119,7 @@ Public Class ProjectTests
         End Using
         Dim site As String = Database.Db_Get_Record_Single("SELECT site_id FROM sites WHERE title='Cats' AND spider_depth=3 AND disallowed='private' AND can_leave_domain=1")
         Assert.NotEqual("", site)
-        Dim Saved As Func(Of String()) = Function() Database.Db_Get_Record("SELECT CONCAT(xpath_name, ' ', xpath_result_is_html, ' ', xpath_order) FROM sites_xpath WHERE site_id=" & site & " ORDER BY xpath_id")
+        Dim Saved As Func(Of String()) = Function() TestDb.Column("SELECT CONCAT(xpath_name, ' ', xpath_result_is_html, ' ', xpath_order) FROM sites_xpath WHERE site_id=@p0 ORDER BY xpath_id", site)
         Assert.Equal({"title 0 2", "body 1 2"}, Saved())
 
         Using main As New frmMain
