@@ -11,8 +11,7 @@ Public Class EngineTests
             frm.Show()
             frm.txtRootURL.Text = site.Root & "index.html"
             frm.btnURL.PerformClick()
-            Assert.True(UI.WaitFor(Function() frm.wbMain.DocumentText.Contains("Welcome")))
-            UI.WaitFor(Function() False, 1)
+            Assert.True(UI.WaitFor(Function() frm.wbMain.ReadyState = WebBrowserReadyState.Complete AndAlso frm.wbMain.DocumentText.Contains("Welcome")))
             For Each r As String() In {New String() {"title", "//h1", "", "0"}, New String() {"body", "//div[@class='c']", "//span", "1"}}
                 frm.lvMain.Items.Add(r(0)).SubItems.AddRange({r(1), r(2), r(3), "", "", ""})
             Next

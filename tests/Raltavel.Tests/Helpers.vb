@@ -13,15 +13,14 @@ Public Module TestDb
     Public Const Password As String = "raltavel"
     Public Const Name As String = "raltavel_test"
 
-    Public Function Fresh() As String
+    Public Sub Fresh()
         Config.showCriticalMessage = False
         Dim cn As String = Config.Connection_Create(Server, User, Password, "", False)
         Database.Db_Query("DROP DATABASE IF EXISTS " & Name & "; CREATE DATABASE " & Name, cn)
         cn = Config.Connection_Create(Server, User, Password, Name)
         Database.Db_Query(Global.Raltavel.My.Resources.ImportSql, cn)
         Global.Raltavel.My.Settings.ConnectionString = cn
-        Return cn
-    End Function
+    End Sub
 
     Private Function Command(ByVal Values As Object()) As MySqlCommand
         Dim cmd As New MySqlCommand
