@@ -34,6 +34,11 @@ Public Class frmBrowser
     End Sub
 
 
+    Private Sub frmBrowser_Resize(sender As Object, e As EventArgs) Handles Me.Resize, Me.Shown
+        ' Under Mono the address box's text box is laid out one pixel wide unless its size is set once the form is shown.
+        tsbURL.Size = New Size(200, 25)
+    End Sub
+
     Private Sub tsbSource_Click(sender As System.Object, e As System.EventArgs) Handles tsbSource.Click
         ' The panel and the button state are flipped together so the check mark keeps matching the
         ' panel's visibility.

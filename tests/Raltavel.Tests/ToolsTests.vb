@@ -24,6 +24,8 @@ Public Class ToolsTests
         Using site As New TestSite, frm As New frmBrowser
             site.Pages("a/page.html") = "<html><head><title>A page</title></head><body><a href='/b.html'>b</a><a href='http://other.example/c'>c</a></body></html>"
             frm.Show()
+            ' Under Mono the address box's hosted text box can be left one pixel wide: no click reaches it.
+            Assert.True(frm.tsbURL.Control.Width > 100, "address box width " & frm.tsbURL.Control.Width)
             frm.tsbURL.Text = site.Root & "a/page.html"
             frm.tsbRefresh.PerformClick()
             Assert.True(UI.WaitFor(Function() frm.rtbMain.Text.Contains("A page")))
