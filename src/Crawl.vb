@@ -161,8 +161,8 @@ Public Class Crawl
 
             ' ContentLength is -1 when the server sends no length (for example chunked replies).
             ' In that case the body is not read and full_html stays "".
-            If webReq.GetResponse().ContentLength > 0 Then
-                Dim sr As New StreamReader(webReq.GetResponse().GetResponseStream())
+            If webResp.ContentLength > 0 Then
+                Dim sr As New StreamReader(webResp.GetResponseStream())
                 full_html = sr.ReadToEnd()
                 ' Save the file to the folder when the response is an image
                 If Content_Type.Contains("image/") Then
@@ -227,6 +227,8 @@ Public Class Crawl
 
             Status_Code = webResp.StatusCode
             Status = webResp.StatusDescription
+            ' Closing the response frees the connection, read or not.
+            webResp.Close()
         Catch exc As WebException
 
         Finally
@@ -293,6 +295,7 @@ Public Class Crawl
 
             webClient.DownloadStringAsync(uriForUse)
         Catch exc As Exception
+            Config.ShowError("Get With WebClient With Progress: " & exc.ToString, "")
 
         Finally
 

@@ -17,9 +17,8 @@ Public Class Encript
     Public Function getMD5Hash(strToHash As String) As String
         ' Output is 32 lowercase hex characters.
         Dim md5Obj As New System.Security.Cryptography.MD5CryptoServiceProvider()
-        ' ASCII maps every non-ASCII character to "?", so texts differing only in such characters
-        ' give the same hash.
-        Dim bytesToHash() As Byte = System.Text.Encoding.ASCII.GetBytes(strToHash)
+        ' UTF-8 keeps every character apart and gives ASCII text the same bytes as before.
+        Dim bytesToHash() As Byte = System.Text.Encoding.UTF8.GetBytes(strToHash)
 
         bytesToHash = md5Obj.ComputeHash(bytesToHash)
         Dim strResult As String = ""

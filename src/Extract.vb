@@ -31,6 +31,10 @@ Public Class Extract
             ' Only links from a tags are returned, resolved against Data("url") as Domain.
             ListUrl = .Tag_Ahref()
         End With
+        ' An anchor without href gives "", which is no link to follow.
+        Do While ListUrl.Contains("")
+            ListUrl.Remove("")
+        Loop
         Return ListUrl
     End Function
 End Class

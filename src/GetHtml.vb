@@ -14,20 +14,23 @@ Public Class GetHtml
     ''' the line that stopped it: "" for a blank line, Nothing at the end.
     ''' </summary>
     Function GetWith_StreamReader() As String
-        Dim myWebClient As New WebClient()
+        Using myWebClient As New WebClient()
 
 
-        Dim myStream As Stream = myWebClient.OpenRead(_url)
+            Dim myStream As Stream = myWebClient.OpenRead(_url)
 
-        Dim sr As New StreamReader(myStream)
-        Dim sizeFile As String = ""
-        sizeFile = sr.ReadLine()
-        Do While sizeFile IsNot Nothing AndAlso sizeFile.Length > 0
-            Console.WriteLine(sizeFile)
-            sizeFile = sr.ReadLine()
-        Loop
+            ' Closing the reader closes the response stream and its connection.
+            Using sr As New StreamReader(myStream)
+                Dim sizeFile As String = ""
+                sizeFile = sr.ReadLine()
+                Do While sizeFile IsNot Nothing AndAlso sizeFile.Length > 0
+                    Console.WriteLine(sizeFile)
+                    sizeFile = sr.ReadLine()
+                Loop
 
-        Return sizeFile
+                Return sizeFile
+            End Using
+        End Using
     End Function
 
 End Class

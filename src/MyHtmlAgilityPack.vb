@@ -18,8 +18,8 @@ Public Class MyHtmlAgilityPack
     ''' <remarks>Javadocument</remarks>
     Sub New(ByVal Html As String)
         _html = Html
-        ' The same markup is kept as raw text and as a parsed tree. Setting HTML later changes
-        ' only the text, not _doc.
+        ' The same markup is kept as raw text and as a parsed tree. Setting HTML later reloads
+        ' both.
         _doc.LoadHtml(Html)
     End Sub
 
@@ -38,8 +38,8 @@ Public Class MyHtmlAgilityPack
     Public Function Convert(Optional ByVal xPath As String = "")
         Dim sw As StringWriter = New StringWriter
         If xPath.Length > 0 Then
-            Dim h As HtmlAgilityPack.HtmlNode = _doc.DocumentNode
-            ConvertTo(h, sw)
+            Dim h As HtmlAgilityPack.HtmlNode = _doc.DocumentNode.SelectSingleNode(xPath)
+            If h IsNot Nothing Then ConvertTo(h, sw)
         Else
             ConvertTo(_doc.DocumentNode, sw)
         End If
@@ -127,7 +127,7 @@ Public Class MyHtmlAgilityPack
                         Str_remove = Str_remove.Trim
                         If str.Contains(Str_remove) Then
                             Dim Startcutter As Integer = str.IndexOf(Str_remove)
-                            If Startcutter >= 1 Then
+                            If Startcutter >= 0 Then
                                 str = str.Remove(Startcutter, Str_remove.Length)
                             End If
                         End If
@@ -155,8 +155,9 @@ Public Class MyHtmlAgilityPack
             For Each item As HtmlAgilityPack.HtmlNode In arrahref
                 Dim url As String = item.GetAttributeValue("href", "")
                 If Not String.IsNullOrEmpty(_domain) Then
-                    If Not url.StartsWith("http://") And Not url.StartsWith("https://") Then
-                        url = Domain & url
+                    ' Resolved against the page address, so "b.html", "//host/x" and "#top" come out whole.
+                    If url.Length > 0 And Not url.StartsWith("http://") And Not url.StartsWith("https://") Then
+                        url = New Uri(New Uri(_domain), url).AbsoluteUri
                     End If
                 End If
                 arrahref_o.Add(url)
@@ -171,8 +172,8 @@ Public Class MyHtmlAgilityPack
             For Each item As HtmlAgilityPack.HtmlNode In arrahref
                 Dim url As String = item.GetAttributeValue("href", "")
                 If Not String.IsNullOrEmpty(_domain) Then
-                    If Not url.StartsWith("http://") And Not url.StartsWith("https://") Then
-                        url = Domain & url
+                    If url.Length > 0 And Not url.StartsWith("http://") And Not url.StartsWith("https://") Then
+                        url = New Uri(New Uri(_domain), url).AbsoluteUri
                         ' Only rewritten values are written back, so absolute links keep their
                         ' original attribute.
                         item.SetAttributeValue("href", url)
@@ -192,8 +193,8 @@ Public Class MyHtmlAgilityPack
             For Each item As HtmlAgilityPack.HtmlNode In arrImg
                 Dim url As String = item.GetAttributeValue("src", "")
                 If Not String.IsNullOrEmpty(_domain) Then
-                    If Not url.StartsWith("http://") And Not url.StartsWith("https://") Then
-                        url = Domain & url
+                    If url.Length > 0 And Not url.StartsWith("http://") And Not url.StartsWith("https://") Then
+                        url = New Uri(New Uri(_domain), url).AbsoluteUri
                         item.SetAttributeValue("src", url)
                     End If
                 End If
@@ -209,8 +210,8 @@ Public Class MyHtmlAgilityPack
             For Each item As HtmlAgilityPack.HtmlNode In arrlink
                 Dim url As String = item.GetAttributeValue("href", "")
                 If Not String.IsNullOrEmpty(_domain) Then
-                    If Not url.StartsWith("http://") And Not url.StartsWith("https://") Then
-                        url = Domain & url
+                    If url.Length > 0 And Not url.StartsWith("http://") And Not url.StartsWith("https://") Then
+                        url = New Uri(New Uri(_domain), url).AbsoluteUri
                         item.SetAttributeValue("href", url)
                     End If
                 End If
@@ -230,7 +231,7 @@ Public Class MyHtmlAgilityPack
                     ' attribute set to the domain alone.
                     If url.Length > 0 Then
                         If Not url.StartsWith("http://") And Not url.StartsWith("https://") Then
-                            url = Domain & url
+                            url = New Uri(New Uri(_domain), url).AbsoluteUri
                             item.SetAttributeValue("src", url)
                         End If
                     End If
@@ -392,12 +393,12 @@ Public Class MyHtmlAgilityPack
                 If Not doc Is Nothing Then
                     Select Case doc.Item(0).Name.ToLower
                         Case "img"
-                            str &= doc.Item(0).Attributes("src").Value
+                            str &= doc.Item(0).GetAttributeValue("src", "")
                             If WithInnerHtml Then
-                                str &= "<img src=""" & str & """ />"
+                                str &= "<img src=""" & doc.Item(0).GetAttributeValue("src", "") & """ />"
                             End If
                         Case "a"
-                            str &= doc.Item(0).Attributes("href").Value
+                            str &= doc.Item(0).GetAttributeValue("href", "")
                             If WithInnerHtml Then
                                 str &= doc.Item(0).InnerHtml
                             End If
@@ -423,8 +424,9 @@ Public Class MyHtmlAgilityPack
         Try
             Dim doc = _doc.DocumentNode.SelectNodes(xPath)
             If Not doc Is Nothing Then
-                ' Returns the InnerText of the first node matched, or "" when nothing matches.
-                str = doc.Item(0).InnerText
+                ' An XPath ending in an attribute, such as "//a/@href", gives that attribute's value
+                ' of the first node matched; any other gives its InnerText, and no match gives "".
+                str = doc.Item(0).GetAttributeValue(xPath.Substring(xPath.LastIndexOf("@") + 1), doc.Item(0).InnerText)
             End If
         Catch ex As Exception
             ShowError(ex.ToString, "Get Text from xPath")
@@ -449,8 +451,9 @@ Public Class MyHtmlAgilityPack
                 End If
             Next
         End If
-        ' The returned markup is reloaded into _doc but not stored in _html.
+        ' The returned markup is reloaded into _doc and stored in _html.
         str = _doc.DocumentNode.InnerHtml
+        _html = str
         _doc.LoadHtml(str)
         Return str
     End Function
@@ -513,6 +516,7 @@ Public Class MyHtmlAgilityPack
         End Get
         Set(value As String)
             _html = value
+            _doc.LoadHtml(value)
         End Set
     End Property
 

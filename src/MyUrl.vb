@@ -18,8 +18,9 @@ Public Class MyUrl
 
     Public Function IsSameHost(ByVal MainHost As String) As Boolean
         IsSameHost = False
-        ' This is a substring test, so "sub.example.com" matches "example.com".
-        If Host.Contains(MainHost) Then
+        ' The host itself or one under it, so "sub.example.com" matches "example.com" and
+        ' "notexample.com" does not.
+        If Host = MainHost Or Host.EndsWith("." & MainHost) Then
             IsSameHost = True
         End If
 

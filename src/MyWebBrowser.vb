@@ -4,7 +4,8 @@ Public Class MyWebBrowser
 
     Sub New(ByVal Html As String)
         _html = Html
-        _wb.Document.Write(Html)
+        ' A new control has no document until it is given one.
+        _wb.DocumentText = Html
     End Sub
 
     ''' <summary>

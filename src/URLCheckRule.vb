@@ -6,7 +6,7 @@ Public Class URLCheckRule
 
     ''' <summary>
     ''' Checks run in order and stop at the first refusal, which sets Status. On an exception the
-    ''' error is shown and the result reached so far is returned.
+    ''' error is shown and the link is refused with the error as Status.
     ''' </summary>
     Public Function Check_Rule(Uri As String, ByRef Status As String) As Boolean
         Dim Result As Boolean = True
@@ -58,10 +58,10 @@ Public Class URLCheckRule
                 '-------------------------------
                 If Data.Item("disallowed").Length > 0 Then
                     ' Words are neither trimmed nor lowercased. An empty entry from a trailing
-                    ' comma is contained in every URL.
+                    ' comma is skipped.
                     Dim arrDisallow() As String = Split(Data.Item("disallowed"), ",")
                     For Each word As String In arrDisallow
-                        If Uri.Contains(word) Then
+                        If word.Length > 0 And Uri.Contains(word) Then
                             Status = "Banned Exclude/Disallow, URL contain word """ & word & """"
                             Result = False
                             Exit For
@@ -80,7 +80,7 @@ Public Class URLCheckRule
                     ' spaces.
                     For Each word As String In arrInclude
                         Dim wordSmall As String = word.ToLower.Trim
-                        If UruSmall.Contains(wordSmall) Then
+                        If wordSmall.Length > 0 And UruSmall.Contains(wordSmall) Then
                             take_ok = True
                             Exit For
                         End If
@@ -98,6 +98,9 @@ Public Class URLCheckRule
                 End If
             End If
         Catch ex As Exception
+            ' A link that can't be checked, such as a relative one, is refused.
+            Status = ex.Message
+            Result = False
             Config.ShowError(ex.ToString, "Thread Check Rule")
         End Try
 

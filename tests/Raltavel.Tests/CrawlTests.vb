@@ -80,7 +80,26 @@ Public Class CrawlTests
             Assert.Contains("X-Test", Enumerable.Range(0, cr.Header.GetLength(1)).Select(Function(i) cr.Header(0, i)))
             Assert.Contains(site.Root & "b.html", cr.GetWith_WebClient(True))
             Assert.Equal("", New Crawl(site.Root & "missing.html").GetWith_WebRequest())
+
+            ' An empty page, or a read that stops at a blank line, frees its connection: more
+            ' fetches than the host's connection limit finish at once.
+            site.Pages("empty.html") = ""
+            site.Pages("head.html") = "one" & vbCrLf & vbCrLf & "rest"
+            Dim fetches As Threading.Tasks.Task = Threading.Tasks.Task.Run(Sub()
+                                               For i As Integer = 1 To 3
+                                                   Call New Crawl(site.Root & "empty.html").GetWith_HttpWebRequest()
+                                                   Assert.Equal("", New GetHtml(site.Root & "head.html").GetWith_StreamReader())
+                                               Next
+                                           End Sub)
+            Assert.True(fetches.Wait(10000), "a fetch waited for a connection")
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub Page_hash_tells_apart_texts_that_differ_outside_ASCII()
+        Dim enc As New Encript
+        Assert.Equal("900150983cd24fb0d6963f7d28e17f72", enc.getMD5Hash("abc"))
+        Assert.NotEqual(enc.getMD5Hash("café"), enc.getMD5Hash("cafè"))
     End Sub
 
     <Fact>

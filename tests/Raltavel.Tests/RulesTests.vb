@@ -7,6 +7,7 @@ Public Class RulesTests
         unlink.Columns.Add("unlink_id")
         unlink.Columns.Add("word")
         unlink.Rows.Add("1", "/ads/")
+        Config.showCriticalMessage = False
         Dim data As New NameValueCollection From {{"host", "site.test"}, {"can_leave_domain", CanLeave.ToString}, {"spider_depth", Depth.ToString},
                                                    {"disallowed", "private,login"}, {"required", "News , blog"}}
         Return New URLCheckRule With {.dtUnlink = unlink, .Data = data, .Level = Level}
@@ -18,6 +19,7 @@ Public Class RulesTests
     <InlineData("http://site.test/news/private", False, "Banned Exclude/Disallow, URL contain word ""private""")>
     <InlineData("http://site.test/about", False, "Banned Include/Required, URL must contain word ""News ,  blog""")>
     <InlineData(" http://site.test/BLOG/1 ", True, "")>
+    <InlineData("news/1", False, "Object reference not set to an instance of an object")>
     Public Sub Check_Rule_refuses_with_its_reason(ByVal Url As String, ByVal Expected As Boolean, ByVal Status As String)
         Dim got As String = ""
         Assert.Equal(Expected, Rule(1, 2, False).Check_Rule(Url, got))
@@ -41,7 +43,7 @@ Public Class RulesTests
     Public Sub Extract_Html_returns_the_links_against_the_page_url()
         Dim ext As New Extract("<p><a href='/a'>a</a><a href='https://x.test/b'>b</a><a>none</a></p>")
         ext.Data = New NameValueCollection From {{"url", "http://site.test:81/dir/page.html"}}
-        Assert.Equal({"http://site.test:81/a", "https://x.test/b", "http://site.test:81"}, ext.Extract_Html().Cast(Of String).ToArray)
+        Assert.Equal({"http://site.test:81/a", "https://x.test/b"}, ext.Extract_Html().Cast(Of String).ToArray)
     End Sub
 
     <Fact>
@@ -50,25 +52,27 @@ Public Class RulesTests
         Assert.Equal("My Post", hap.Tag_Title("//title", "| Blog, - Site"))
         Assert.Equal("One", hap.Tag_Title("//h1"))
         Assert.Equal("", hap.Tag_Title("//h2"))
+        hap.HTML = "<title>New | Blog</title>"
+        Assert.Equal("New", hap.Tag_Title("//title", "| Blog"))
     End Sub
 
     <Fact>
     Public Sub Validate_tags_make_relative_addresses_absolute()
-        Dim hap As New MyHtmlAgilityPack("<a href='/a'>a</a><a href='http://x.test/b'>b</a><img src='/i.png'><link href='/s.css'><script src='/j.js'></script><script>var x;</script>")
+        Dim hap As New MyHtmlAgilityPack("<a href='/a'>a</a><a href='http://x.test/b'>b</a><a href='c.html'>c</a><a href='//cdn.test/d'>d</a><a name='e'>e</a><img src='/i.png'><link href='/s.css'><script src='/j.js'></script><script>var x;</script>")
         hap.Domain = "https://site.test/path/page"
-        Assert.Equal({"https://site.test/a", "http://x.test/b"}, hap.Tag_Ahref().Cast(Of String).ToArray)
+        Assert.Equal({"https://site.test/a", "http://x.test/b", "https://site.test/path/c.html", "https://cdn.test/d", ""}, hap.Tag_Ahref().Cast(Of String).ToArray)
         hap.Validate_Tag_Ahref()
         hap.Validate_Tag_Img()
         hap.Validate_Tag_Link()
         hap.Validate_Tag_Script()
-        Assert.Equal("<a href='https://site.test/a'>a</a><a href='http://x.test/b'>b</a><img src='https://site.test/i.png'><link href='https://site.test/s.css'><script src='https://site.test/j.js'></script><script>var x;</script>", hap.HTML)
+        Assert.Equal("<a href='https://site.test/a'>a</a><a href='http://x.test/b'>b</a><a href='https://site.test/path/c.html'>c</a><a href='https://cdn.test/d'>d</a><a name='e'>e</a><img src='https://site.test/i.png'><link href='https://site.test/s.css'><script src='https://site.test/j.js'></script><script>var x;</script>", hap.HTML)
     End Sub
 
     <Fact>
     Public Sub Get_Text_From_xPath_gives_a_line_per_path()
         Dim hap As New MyHtmlAgilityPack("<h1>Head <b>bold</b></h1><img src='/c.png'><a href='/x'>link</a>")
         Assert.Equal("Head bold" & vbCrLf & "/c.png" & vbCrLf & "/x" & vbCrLf & vbCrLf, hap.Get_Text_From_xPath("//h1,//img,//a,//p"))
-        Assert.Equal("Head <b>bold</b>" & vbCrLf & "/xlink" & vbCrLf, hap.Get_Text_From_xPath("//h1,//a", True))
+        Assert.Equal("Head <b>bold</b>" & vbCrLf & "/c.png<img src=""/c.png"" />" & vbCrLf & "/xlink" & vbCrLf, hap.Get_Text_From_xPath("//h1,//img,//a", True))
     End Sub
 
     <Fact>
@@ -83,6 +87,7 @@ Public Class RulesTests
     Public Sub Convert_gives_the_readable_text()
         Dim hap As New MyHtmlAgilityPack("<p>a &amp; b</p><script>x()</script><style>p{}</style><!-- c --><p>c<br>d</p>")
         Assert.Equal(vbCrLf & vbCrLf & "a & b " & vbCrLf & vbCrLf & "c " & vbLf & "d ", hap.Convert())
+        Assert.Equal(vbCrLf & vbCrLf & "c " & vbLf & "d ", hap.Convert("//p[2]"))
     End Sub
 
     <Fact>
