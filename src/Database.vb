@@ -24,7 +24,7 @@ Module Database
         Catch ex As Exception
             myConn.Close()
 
-            ShowError("DB_QUERY: " & Sql & vbCrLf & ex.ToString)
+            If ShowMessage Then ShowError("DB_QUERY: " & Sql & vbCrLf & ex.ToString)
         End Try
 
         Return returned
@@ -56,7 +56,7 @@ Module Database
         Catch ex As Exception
             myConn.Close()
 
-            ShowError("DB QUERY CMD: " & Sql & vbCrLf & ex.ToString)
+            If ShowMessage Then ShowError("DB QUERY CMD: " & Sql & vbCrLf & ex.ToString)
 
         End Try
 

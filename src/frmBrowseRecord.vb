@@ -93,7 +93,7 @@ Public Class frmBrowseRecord
 
         ' The INNER JOIN drops links that have no links_xpath row. DISTINCT collapses the repeats
         ' when a link has several xpath rows.
-        Dim sqlstring As String = "SELECT DISTINCT a.link_id, a.url, indexdate, size, md5sum, level, crawl, link_iscontent FROM links a INNER JOIN links_xpath b ON b.link_id = a.link_id " & and_site_id & useSearchContent & "ORDER BY " & RecordOption("order") & " " & RecordOption("by") & " LIMIT " & CInt(RecordOption("limit"))
+        Dim sqlstring As String = "SELECT DISTINCT a.link_id, a.url, a.title, indexdate, size, md5sum, level, crawl, link_iscontent FROM links a INNER JOIN links_xpath b ON b.link_id = a.link_id " & and_site_id & useSearchContent & "ORDER BY " & RecordOption("order") & " " & RecordOption("by") & " LIMIT " & CInt(RecordOption("limit"))
 
 
         Dim sqlcommand As New MySqlCommand(sqlstring, sqlconn)
@@ -207,7 +207,7 @@ Public Class frmBrowseRecord
     Private Sub tscLimit_TextChanged(sender As Object, e As System.EventArgs) Handles tscLimit.TextChanged
 
         ' Jika bukan angka abaikan perintah
-        If Not IsNumeric(tscLimit.Text) Then Return
+        If Not Integer.TryParse(tscLimit.Text, Nothing) Then Return
 
         ' TextChanged fires on each keystroke, so typing 1000 reloads at 1, 10, 100 and 1000. Zero
         ' and the listed "-1" leave the current limit unchanged.
@@ -384,9 +384,8 @@ Public Class frmBrowseRecord
 
     Private Sub Local_Search_Record()
 
-        ' An empty box does not clear RecordOption("search"), so the previous term stays in
-        ' effect.
-        If tstSearch.Text.Length > 0 Then
+        ' An empty box clears a previous term, and the full list comes back.
+        If tstSearch.Text.Length > 0 Or RecordOption("search").Length > 0 Then
 
             RecordOption("search") = tstSearch.Text
 
@@ -458,9 +457,9 @@ Public Class frmBrowseRecord
     ''' </summary>
     Private Sub lvMain_ItemSelectionChanged(sender As Object, e As System.Windows.Forms.ListViewItemSelectionChangedEventArgs) Handles lvMain.ItemSelectionChanged
 
-        If Not ( lvMain.SelectedItems Is Nothing) Then
+        If lvMain.SelectedItems.Count > 0 Then
 
-           _selected_item = e.Item.Tag
+           _selected_item = lvMain.SelectedItems(0).Tag
 
         Else
 
@@ -481,7 +480,8 @@ Public Class frmBrowseRecord
 
             If MsgBox("Are you sure to delete this URIs """ & url & """? " , MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Confirmation Delete") = MsgBoxResult.Yes Then
 
-                Dim link_id As String = _selected_item
+                ' The row named in the question is the one deleted.
+                Dim link_id As String = lvMain.SelectedItems.Item(0).Tag
                 Dim sqlconn As New MySqlConnection(My.Settings.ConnectionString)
 
                 Try

@@ -110,6 +110,8 @@ Public Class frmBrowser
         ' DocumentCompleted sets it back to "Refresh".
         If tsbRefresh.Text = "Stop" Then
             wbMain.Stop()
+            ' A stopped load raises no DocumentCompleted to set the caption back.
+            tsbRefresh.Text = "Refresh"
         ElseIf String.IsNullOrEmpty(rtbMain.Text) Then
             Local_Navigate(tsbURL.Text)
         Else
@@ -161,7 +163,7 @@ Public Class frmBrowser
             End If
 
             ' A value of -1 marks the end of the download.
-            If e.CurrentProgress = -1 Or e.CurrentProgress = 100 Then
+            If e.CurrentProgress = -1 Or e.CurrentProgress = e.MaximumProgress Then
                 tspbMain.Value = 100
                 tspbMain.Visible = False
             End If
@@ -186,8 +188,11 @@ Public Class frmBrowser
         Dim analytics As New MyHtmlAgilityPack(rtbMain.Text)
         Dim links As New ArrayList
 
-        ' Throws if the address bar does not hold an absolute URI.
-        analytics.Domain = (New Uri(tsbURL.Text)).AbsoluteUri
+        ' An address bar that does not hold an absolute URI leaves the links as written.
+        Try
+            analytics.Domain = (New Uri(tsbURL.Text)).AbsoluteUri
+        Catch ex As UriFormatException
+        End Try
         lvInfo.Items.Clear()
 
         links = analytics.Tag_Ahref()

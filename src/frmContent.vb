@@ -129,7 +129,7 @@ Public Class frmContent
                     strResult = strResult & IIf(Width > 0, "width=" & Width & " ", "width=640 ")
                     strResult = strResult & IIf(Height > 0, "height=" & Height & " ", "height=390 ")
                     strResult = strResult & IIf(Frameborder > 0, "frameborder=" & Frameborder & " ", "frameborder=0 ")
-                    VideoID = "<iframe " & strResult & " type='text/html' src='http://www.youtube.com/embed/" & strId & strAdd & "' />"
+                    VideoID = "<iframe " & strResult & " type='text/html' src='http://www.youtube.com/embed/" & strId & strAdd & "'></iframe>"
                 Case "object"
                     'example
                     ' <object width="425" height="344"> 
@@ -138,10 +138,13 @@ Public Class frmContent
                     ' <embed src="https://www.youtube.com/v/1gSh7W815O8?version=3&autoplay=0"
                     ' type="application/x-shockwave-flash" allowscriptaccess="always" width="425" height="344"></embed> 
                     ' </object> 
+                    ' With no size given the player gets the iframe's default size.
+                    If Width = 0 Then Width = 640
+                    If Height = 0 Then Height = 390
                     VideoID = "<object width=" & Width & " height=" & Height & "> " & _
-                    "<param name=movie value=https://www.youtube.com/v/" & strId & "?version=3&autoplay=" & AutoPlay & ";></param>" & _
+                    "<param name=movie value=https://www.youtube.com/v/" & strId & "?version=3&autoplay=" & IIf(AutoPlay, 1, 0) & "></param>" & _
                     "<param name=allowScriptAccess value=always></param>" & _
-                    "<embed src=https://www.youtube.com/v/" & strId & "?version=3&autoplay=" & AutoPlay & " " & _
+                    "<embed src=https://www.youtube.com/v/" & strId & "?version=3&autoplay=" & IIf(AutoPlay, 1, 0) & " " & _
                     "Type = ""application/x-shockwave-flash"" allowscriptaccess = ""always"" " & _
                     "width=" & Width & " height=" & Height & ">" & _
                     "</embed></object>"

@@ -389,7 +389,8 @@ Partial Public Class frmCrawl
                 End If
             Next
         Loop
-        Local_Stop_Crawl()
+        ' The toolbar belongs to the UI thread.
+        Invoke(New Action(AddressOf Local_Stop_Crawl))
     End Sub
 
     ''' <summary>

@@ -36,10 +36,8 @@ Public Class frmEditLink
                     txtIndexDate.Text = "" & dr("indexdate")
                     txtSize.Text = "" & dr("size")
                     txtMD5SUM.Text = "" & dr("md5sum")
-                    ' The text is converted to Boolean: "True" or "1" checks the box, "False" or
-                    ' "0" clears it. A NULL gives "", which fails conversion and jumps to the
-                    ' error handler, so later fields stay unset.
-                    chkIsCrawl.Checked = "" & dr("crawl")
+                    ' "True" or "1" checks the box; "False", "0" and a NULL clear it.
+                    chkIsCrawl.Checked = ("" & dr("crawl")) = "1" Or ("" & dr("crawl")) = "True"
                     txtLevel.Text = "" & dr("level")
                     txtContentType.Text = "" & dr("content_type")
                     txtStatusCode.Text = "" & dr("status_code")

@@ -100,7 +100,7 @@ Public Class frmElement
                 tspbMain.Value = CInt((e.CurrentProgress * 100) / e.MaximumProgress)
             End If
             ' The browser reports -1 when loading ends, which hides the bar.
-            If e.CurrentProgress = -1 Or e.CurrentProgress = 100 Then
+            If e.CurrentProgress = -1 Or e.CurrentProgress = e.MaximumProgress Then
                 tspbMain.Value = 100
                 tspbMain.Visible = False
             End If
@@ -124,6 +124,7 @@ Public Class frmElement
     Private Sub tsbRefresh_Click(sender As System.Object, e As System.EventArgs) Handles tsbRefresh.Click
         If tsbRefresh.Text = "Stop" Then
             wbMain.Stop()
+            tsbRefresh.Text = "Refresh"
         Else
             wbMain.Refresh()
         End If
@@ -205,8 +206,8 @@ Public Class frmElement
     End Sub
 
     Private Sub mnuLink_Click(sender As System.Object, e As System.EventArgs) Handles mnuLink.Click
-        ' Ele is the last element found under the mouse.
-        MsgBox(Ele.GetAttribute("href"))
+        ' Ele is the last element found under the mouse, Nothing until one was found.
+        If Ele IsNot Nothing Then MsgBox(Ele.GetAttribute("href"))
     End Sub
 
     Private Sub mnuViewSource_Click(sender As System.Object, e As System.EventArgs) Handles mnuViewSource.Click
@@ -299,7 +300,7 @@ Public Class frmElement
                         Next
                     End If
                 End If
-                sdata = sdata & "Title: " & ProTitle & " VALUE INIT: " & ProValue & vbCrLf & "TAG GRAB: " & TagGrab & " TAG REMOVE: " & TagRemove
+                sdata = sdata & "Title: " & ProTitle & " VALUE INIT: " & ProValue & vbCrLf & "TAG GRAB: " & TagGrab & " TAG REMOVE: " & TagRemove & vbCrLf
             Next
             rtbAttribute.Text = sdata
         Catch ex As Exception
@@ -361,7 +362,7 @@ Public Class frmElement
                 Next
                 Dim s As String = ""
                 For l As Integer = 0 To tR.GetUpperBound(1)
-                    s = "<" & tR(0, l).ToLower & " " & tR(1, 0) & "</" & tR(0, l).ToLower & ">"
+                    s &= "<" & tR(0, l).ToLower & " " & tR(1, l) & "</" & tR(0, l).ToLower & ">"
                 Next
                 rtbAttribute.Text = s
             End If

@@ -176,10 +176,10 @@ Public Class frmNew
     Private Sub Local_Save()
         Dim Status As Boolean = True
 
+        Dim sqlConn As New MySqlConnection(My.Settings.ConnectionString)
         Try
             Dim SiteId As Integer
             Dim query As String = ""
-            Dim sqlConn As New MySqlConnection(My.Settings.ConnectionString)
             sqlConn.Open()
             ' A non-empty Site_ID updates the existing row. Otherwise a new row is inserted and
             ' its id comes from LastInsertedId.
@@ -237,6 +237,7 @@ Public Class frmNew
 
         Catch myerror As Exception
             Status = False
+            sqlConn.Close()
             MsgBox("Error" & myerror.ToString, vbOKOnly)
         End Try
 
@@ -252,14 +253,15 @@ Public Class frmNew
     ''' otherwise.
     ''' </summary>
     Private Sub Local_Save_xPath(ByVal SiteId As Integer)
+        Dim sqlConn As New MySqlConnection(My.Settings.ConnectionString)
         Try
-            Dim sqlConn As New MySqlConnection(My.Settings.ConnectionString)
             sqlConn.Open()
 
             Dim i As Integer = 1
             For Each lvItem As ListViewItem In lvMain.Items
                 ' Check if it is for update or insert
-                Dim lXPathId As Integer = lvItem.Tag
+                ' A row that was never saved has no Tag, or an empty one, and gives 0.
+                Dim lXPathId As Integer = Val("" & lvItem.Tag)
                 Dim xPath_Name As String = lvItem.SubItems(0).Text
                 Dim xPath_Value As String = lvItem.SubItems(1).Text
                 Dim xPath_Value_Remove As String = lvItem.SubItems(2).Text
@@ -330,6 +332,8 @@ Public Class frmNew
 
         Catch myerror As Exception
             ShowError(myerror.ToString, "Local Save xPath")
+        Finally
+            sqlConn.Close()
         End Try
     End Sub
 
@@ -389,17 +393,20 @@ Public Class frmNew
                     Data.Add("host", mUri.Host)
                 End If
 
-                Dim xMainTitle As ListViewItem = lvMain.Items.Add("" & Reader.Item("xpath_name"))
-                xMainTitle.SubItems.Add("" & Reader.Item("xpath_value"))
-                xMainTitle.SubItems.Add("" & Reader.Item("xpath_value_remove"))
-                xMainTitle.SubItems.Add("" & Reader.Item("xpath_result_is_html"))
-                xMainTitle.SubItems.Add("" & Reader.Item("xpath_order"))
-                xMainTitle.SubItems.Add("" & Reader.Item("xpath_auto_tag_begin"))
-                xMainTitle.SubItems.Add("" & Reader.Item("xpath_auto_tag_end"))
+                ' A project with no rules gives one row with null xpath columns, and no rule.
+                If Not IsDBNull(Reader.Item("xpath_id")) Then
+                    Dim xMainTitle As ListViewItem = lvMain.Items.Add("" & Reader.Item("xpath_name"))
+                    xMainTitle.SubItems.Add("" & Reader.Item("xpath_value"))
+                    xMainTitle.SubItems.Add("" & Reader.Item("xpath_value_remove"))
+                    xMainTitle.SubItems.Add("" & Reader.Item("xpath_result_is_html"))
+                    xMainTitle.SubItems.Add("" & Reader.Item("xpath_order"))
+                    xMainTitle.SubItems.Add("" & Reader.Item("xpath_auto_tag_begin"))
+                    xMainTitle.SubItems.Add("" & Reader.Item("xpath_auto_tag_end"))
 
-                ' The xpath_id stored here is how Local_Save_xPath and btnRemove find the database
-                ' row later.
-                xMainTitle.Tag = "" & Reader.Item("xpath_id")
+                    ' The xpath_id stored here is how Local_Save_xPath and btnRemove find the database
+                    ' row later.
+                    xMainTitle.Tag = "" & Reader.Item("xpath_id")
+                End If
 
             End While
             Reader.Close()
@@ -495,7 +502,7 @@ Public Class frmNew
                 ' If no attribute matched, List_Detail stays 0 by 0, GetUpperBound(1) is -1 and
                 ' the loop does not run.
                 For i As Integer = 0 To List_Detail.GetUpperBound(1)
-                    ScriptDebugInfo &= "<" & List_Detail(0, i).ToLower & " " & List_Detail(1, 0) & "</" & List_Detail(0, i).ToLower & ">"
+                    ScriptDebugInfo &= "<" & List_Detail(0, i).ToLower & " " & List_Detail(1, i) & "</" & List_Detail(0, i).ToLower & ">"
                 Next
                 rtbBrowser.Text = ScriptDebugInfo
                 _xpath = Local_Get_xPath(outter, TagName)
@@ -525,11 +532,8 @@ Public Class frmNew
                     Console = "//" & list_temp(0, i)
                     For Each attrib As String In paramName
                         If (list_temp(1, i).ToLower.Contains(attrib)) Then
-                            Dim temp() As String
-                            ' Only the text between the first and second '=' is kept as the
-                            ' attribute value.
-                            temp = list_temp(1, i).Split("="c)
-                            Dim temps As String = temp(1).Trim
+                            ' The value runs from the matched attribute to the next "name=" or the end.
+                            Dim temps As String = System.Text.RegularExpressions.Regex.Match(list_temp(1, i), "(?:^| )" & attrib & "(.*?) (?=[^ =]+=|$)").Groups(1).Value.Trim
                             Console &= "[@" & attrib & """" & temps & """]"
                             Exit For
                         End If
@@ -634,9 +638,9 @@ Public Class frmNew
             txtName.Text = e.Item.SubItems(0).Text
             txtValue.Text = e.Item.SubItems(1).Text
             txtValueRemove.Text = e.Item.SubItems(2).Text
-            ' This relies on VB converting "1", "0", "True" and "False" to Boolean. Loaded rows
-            ' carry 1/0 and rows added by Add carry True/False.
-            chkXPathIsHtml.Checked = e.Item.SubItems(3).Text
+            ' Loaded rows carry 1/0, rows added by Add carry True/False, and rows added from an
+            ' inspected element carry "".
+            chkXPathIsHtml.Checked = e.Item.SubItems(3).Text = "1" Or e.Item.SubItems(3).Text = "True"
             txtPosition.Text = e.Item.SubItems(4).Text
             txtAutoTagBegin.Text = e.Item.SubItems(5).Text
             txtAutoTagEnd.Text = e.Item.SubItems(6).Text
@@ -838,6 +842,8 @@ Public Class frmNew
                         Try
                             realVal = mCheckRule.Check_Rule(item, errorMessage)
                         Catch ex As Exception
+                            realVal = False
+                            errorMessage = ex.Message
                             ShowError(ex.ToString, "Thread Extract HTML")
                         End Try
                         If (realVal) Then
@@ -861,7 +867,7 @@ Public Class frmNew
         If Data.Count = 0 Then
             Data.Add("site_id", "")
             Data.Add("url", txtRootURL.Text)
-            Data.Add("title", txtName.Text)
+            Data.Add("title", txtProjectName.Text)
             Data.Add("spider_depth", nudMaxLinkDeep.Value)
             Data.Add("required", txtInclude.Text)
             Data.Add("disallowed", txtExclude.Text)

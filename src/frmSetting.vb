@@ -68,6 +68,7 @@ Public Class frmSetting
                 CurrentConnection.Close()
             Catch ex As Exception
                 ErrorChecked = False
+                CurrentConnection.Close()
                 MsgBox(ex.ToString, vbCritical, "Create Database")
             End Try
         End If
@@ -129,6 +130,7 @@ Public Class frmSetting
             ' A query error also counts as missing tables, so the Test button then offers to
             ' re-create them.
             ErrorChecked = False
+            CurrentConnection.Close()
             MsgBox(ex.ToString, vbCritical, "Test Table Is Exist")
         End Try
         Return ErrorChecked
@@ -159,7 +161,8 @@ Public Class frmSetting
             ' Exploding connectino key.
             Dim ExpConnection() As String = My.Settings.ConnectionString.Split(";")
             For Each ItemConnection As String In ExpConnection
-                Dim ExpItem() As String = ItemConnection.Split("=")
+                ' Only the first "=" separates, so a value may hold "=" itself.
+                Dim ExpItem() As String = ItemConnection.Split("=".ToCharArray, 2)
                 ' Pieces without an "=", such as the empty piece after a trailing ";", are
                 ' skipped.
                 If ExpItem.GetUpperBound(0) > 0 Then

@@ -44,12 +44,18 @@ Public Class BrowseTests
             frm.tstSearch.Text = "of b"
             GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.tstSearch.TextBox, {New KeyEventArgs(Keys.Enter)})
             Assert.Equal({"b.html"}, Urls(frm))
+            ' An emptied box and Enter bring the full list back.
+            frm.tstSearch.Text = ""
+            GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.tstSearch.TextBox, {New KeyEventArgs(Keys.Enter)})
+            Assert.Equal({"a.html", "b.html"}, Urls(frm))
 
+            ' With two rows selected, the row named in the question is the one deleted.
             frm.lvMain.Items(0).Selected = True
-            Assert.Equal({"Are you sure to delete this URIs ""http://site.test/b.html""? "}, UI.Answering(DialogResult.Yes, Sub() frm.cntDelete.PerformClick()))
-            Assert.Empty(Urls(frm))
+            frm.lvMain.Items(1).Selected = True
+            Assert.Equal({"Are you sure to delete this URIs ""http://site.test/a.html""? "}, UI.Answering(DialogResult.Yes, Sub() frm.cntDelete.PerformClick()))
+            Assert.Equal({"b.html", "c.html"}, Urls(frm))
         End Using
-        Assert.Equal(0, Database.Db_Reccount("SELECT COUNT(*) FROM links_html h JOIN links l ON l.link_id = h.link_id WHERE l.url LIKE '%b.html'"))
+        Assert.Equal(0, Database.Db_Reccount("SELECT COUNT(*) FROM links_html h JOIN links l ON l.link_id = h.link_id WHERE l.url LIKE '%a.html'"))
         Assert.Equal({"3"}, TestDb.Column("SELECT COUNT(*) FROM links WHERE site_id=@p0", site))
     End Sub
 
@@ -80,7 +86,7 @@ Public Class BrowseTests
         Using frm As New frmContent
             frm.Link_ID = link
             frm.Show()
-            Assert.Equal("<h1>Title c</h1><p><img src=""http://site.test/c.png"" /></p><p><iframe width=640 height=390 frameborder=0  type='text/html' src='http://www.youtube.com/embed/abcdefghijk' /></p><p>Body of c</p>", frm.rtbMain.Text)
+            Assert.Equal("<h1>Title c</h1><p><img src=""http://site.test/c.png"" /></p><p><iframe width=640 height=390 frameborder=0  type='text/html' src='http://www.youtube.com/embed/abcdefghijk'></iframe></p><p>Body of c</p>", frm.rtbMain.Text)
             Assert.Equal("Title c", frm.Text)
             Assert.Contains("<body>c</body>", frm.rtbOriginal.Text)
         End Using

@@ -9,6 +9,17 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
+    Public Sub Settings_show_the_saved_connection()
+        Dim kept As String = Global.Raltavel.My.Settings.ConnectionString
+        Global.Raltavel.My.Settings.ConnectionString = Config.Connection_Create("localhost", "raltavel", "pa=ss", "raltavel_test")
+        Using frm As New frmSetting
+            frm.Show()
+            Assert.Equal({"localhost", "raltavel", "pa=ss", "raltavel_test"}, {frm.Server.Text, frm.User_ID.Text, frm.Password.Text, frm.Database_Name.Text})
+        End Using
+        Global.Raltavel.My.Settings.ConnectionString = kept
+    End Sub
+
+    <Fact>
     Public Sub Schema_creates_the_tables_that_settings_checks_for()
         TestDb.Fresh()
         Dim tables As String() = Database.Db_Get_Record("SHOW TABLES")

@@ -68,6 +68,10 @@ Public Class ProjectTests
                                                            frm.btnEditContent.PerformClick()
                                                        End Sub))
             Assert.Equal(2, frm.lvMain.Items.Count)
+            ' A row added from an inspected element has no is-HTML value.
+            frm.lvMain.Items.Add("cover").SubItems.AddRange({"//img", "", "", "", "", ""})
+            frm.lvMain.Items(2).Selected = True
+            Assert.False(frm.chkXPathIsHtml.Checked)
         End Using
     End Sub
 
@@ -146,7 +150,18 @@ Public Class ProjectTests
             frm.tcMain.SelectedTab = frm.tpContent
             frm.btnRemove.PerformClick()
             Assert.Equal({"body"}, Texts(frm.lvMain))
+            frm.lvMain.Items(0).Selected = True
+            frm.btnRemove.PerformClick()
         End Using
-        Assert.Equal({"body 1 2"}, Saved())
+        Assert.Empty(Saved())
+
+        ' A project with no rules opens with an empty list and saves none.
+        Using frm As New frmNew
+            frm.Site_ID = site
+            frm.Show()
+            Assert.Empty(frm.lvMain.Items)
+            frm.btnSave.PerformClick()
+        End Using
+        Assert.Empty(Saved())
     End Sub
 End Class

@@ -32,6 +32,10 @@ Public Class ToolsTests
             Assert.Equal("A page", frm.Text)
             frm.tsbAnalytics.PerformClick()
             Assert.Equal({site.Root & "b.html", "http://other.example/c"}, frm.lvInfo.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).ToArray)
+            ' An address bar without a scheme lists the links as written.
+            frm.tsbURL.Text = "127.0.0.1"
+            frm.tsbAnalytics.PerformClick()
+            Assert.Equal({"/b.html", "http://other.example/c"}, frm.lvInfo.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).ToArray)
         End Using
     End Sub
 
@@ -46,6 +50,14 @@ Public Class ToolsTests
                 Assert.Equal(before + 1, Application.OpenForms.Count)
                 Application.OpenForms(Application.OpenForms.Count - 1).Close()
             Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Element_inspector_link_item_waits_for_an_element()
+        Using frm As New frmElement
+            frm.Show()
+            frm.mnuLink.PerformClick()
         End Using
     End Sub
 End Class
