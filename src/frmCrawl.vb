@@ -593,7 +593,9 @@ Partial Public Class frmCrawl
         End If
         Dim ext As New Extract(Html)
         With ext
-            .Data = Data
+            ' Links resolve against the page they were found on.
+            .Data = New Collections.Specialized.NameValueCollection(Data)
+            .Data("url") = UrlPage
             Dim arList As ArrayList = .Extract_Html
             ' Level is raised once before the loop, so every link found on a page gets the
             ' parent's level plus one. For example, links on a level 2 page are saved at level 3.

@@ -5,8 +5,8 @@ Public Class CrawlTests
     Private Function Site_With_Pages(ByVal site As TestSite) As Integer
         site.Pages("index.html") = "<html><head><title>Home</title></head><body><h1>Home page</h1><div class='c'><p>Welcome</p></div>" &
             "<a href='/p1.html'>1</a><a href='/sub/p2.html'>2</a><a href='http://away.example/x.html'>away</a><a href='/private/s.html'>s</a><a href='/ads/b.html'>ad</a></body></html>"
-        site.Pages("p1.html") = "<html><head><title>One</title></head><body><h1>Page one</h1><a href='/sub/p3.html'>3</a></body></html>"
-        site.Pages("sub/p2.html") = "<html><head><title>Two</title></head><body><h1>Page two</h1><div class='c'><p>Two text</p></div></body></html>"
+        site.Pages("p1.html") = "<html><head><title>One</title></head><body><h1>Page one</h1></body></html>"
+        site.Pages("sub/p2.html") = "<html><head><title>Two</title></head><body><h1>Page two</h1><div class='c'><p>Two text</p></div><a href='p3.html'>3</a></body></html>"
         site.Pages("sub/p3.html") = "<html><head><title>Three</title></head><body><h1>Page three</h1></body></html>"
         Database.Db_Query("INSERT INTO unlink (word) VALUES ('/ads/')")
         Dim id As Integer = TestDb.Insert("INSERT INTO sites (url, title, spider_depth, required, disallowed, can_leave_domain, save_to_folder, max_file_count, sample_html, document_type) " &
