@@ -611,9 +611,11 @@ Partial Public Class frmCrawl
 
                 ' check rule
                 Try
-                    ' If the rule check throws, checkRule stays True and the link is still saved.
+                    ' If the rule check throws, the link is refused with the error, as in frmNew's check.
                     checkRule = Thread_Check_Rule(linkUrl, Level, status_msg)
                 Catch ex As Exception
+                    checkRule = False
+                    status_msg = ex.Message
                     ShowError(ex.ToString, "Thread Extract HTML")
                 End Try
 
