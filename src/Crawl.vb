@@ -282,7 +282,6 @@ Public Class Crawl
     ''' calling.
     ''' </summary>
     Public Sub GetWith_WebClient_With_Progress()
-        Dim full_html As String = ""
         Try
             Dim webClient As System.Net.WebClient = New System.Net.WebClient
             Dim uriForUse As New Uri(_url)

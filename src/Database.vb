@@ -117,7 +117,7 @@ Module Database
 
             Do While myReader.Read()
                 ReDim Preserve box(i)
-                box(i) = CStr(myReader(0).ToString)
+                box(i) = myReader(0).ToString
                 i += 1
             Loop
 
@@ -162,7 +162,7 @@ Module Database
                 ReDim Preserve box(Max_Array - 1, i)
 
                 For j As Integer = 0 To Max_Array - 1
-                    box(j, i) = CStr(myReader(j).ToString)
+                    box(j, i) = myReader(j).ToString
                 Next
                 i += 1
             Loop
@@ -202,7 +202,7 @@ Module Database
             myReader = myCmd.ExecuteReader
 
             Do While myReader.Read()
-                Db_Get_Record_Single = CStr(myReader(0).ToString)
+                Db_Get_Record_Single = myReader(0).ToString
             Loop
 
             myReader.Close()

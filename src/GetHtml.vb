@@ -21,14 +21,13 @@ Public Class GetHtml
 
             ' Closing the reader closes the response stream and its connection.
             Using sr As New StreamReader(myStream)
-                Dim sizeFile As String = ""
-                sizeFile = sr.ReadLine()
-                Do While sizeFile IsNot Nothing AndAlso sizeFile.Length > 0
-                    Console.WriteLine(sizeFile)
-                    sizeFile = sr.ReadLine()
+                Dim line As String = sr.ReadLine()
+                Do While line IsNot Nothing AndAlso line.Length > 0
+                    Console.WriteLine(line)
+                    line = sr.ReadLine()
                 Loop
 
-                Return sizeFile
+                Return line
             End Using
         End Using
     End Function

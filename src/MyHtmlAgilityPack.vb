@@ -467,9 +467,6 @@ Public Class MyHtmlAgilityPack
         ' Each comma-separated XPath is applied in turn. KeepGrandChildren True leaves the removed
         ' element's children in its place, and False drops the whole subtree. Returns _html
         ' unchanged when no path matches.
-        Dim mesg As String = ""
-        Dim doc As New HtmlAgilityPack.HtmlDocument
-
         Try
             If xPath.Length > 0 Then
                 Dim arrtags() As String = xPath.Split(",")

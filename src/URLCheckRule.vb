@@ -28,8 +28,8 @@ Public Class URLCheckRule
                 End If
             End If
             If Result Then
-                Dim una As New MyUrl(Uri)
-                If Not una.IsSameHost(Data.Item("host")) Then
+                Dim linkUrl As New MyUrl(Uri)
+                If Not linkUrl.IsSameHost(Data.Item("host")) Then
                     If CBool(Data.Item("can_leave_domain")) Then
                         Status = "Allow leave domain"
                     Else
@@ -38,7 +38,7 @@ Public Class URLCheckRule
                     End If
                     ' This is appended even when leaving is allowed, so Status can be set while
                     ' the result stays True.
-                    Status = Status & " Site (" & Data.Item("host") & " -> URL = " & una.Host & ") = " & una.Url
+                    Status = Status & " Site (" & Data.Item("host") & " -> URL = " & linkUrl.Host & ") = " & linkUrl.Url
                 End If
             End If
 
@@ -73,19 +73,15 @@ Public Class URLCheckRule
             If Result Then
                 If Data.Item("required").Length > 0 Then
                     Dim take_ok As Boolean = False
-                    Dim take_not_ok As Boolean = False
                     Dim arrInclude() As String = Split(Data.Item("required"), ",")
-                    Dim UruSmall As String = Uri.ToLower.Trim
+                    Dim UriSmall As String = Uri.ToLower.Trim
                     ' One matching word is enough. The comparison ignores case and surrounding
                     ' spaces.
                     For Each word As String In arrInclude
                         Dim wordSmall As String = word.ToLower.Trim
-                        If wordSmall.Length > 0 And UruSmall.Contains(wordSmall) Then
+                        If wordSmall.Length > 0 And UriSmall.Contains(wordSmall) Then
                             take_ok = True
                             Exit For
-                        End If
-                        If Not UruSmall.Contains(wordSmall) Then
-                            take_not_ok = True
                         End If
                     Next
                     If take_ok Then

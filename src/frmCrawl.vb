@@ -454,17 +454,13 @@ Partial Public Class frmCrawl
 
                     Dim enc As New Encript
                     ' The hash is taken from the raw downloaded text, before comments are removed.
-                    Dim data_protection As String = enc.getMD5Hash(rValue)
+                    Dim md5sum As String = enc.getMD5Hash(rValue)
 
                     Dim html As New MyHtmlAgilityPack(rValue)
 
                     ' remove comment
                     html.Tag_Comment_Remove()
 
-                    Dim tilte As String = ""
-                    Dim header_x As String = ""
-                    Dim header As String = ""
-                    Dim header_value(,) As String = cr.Header
                     Dim content_type As String = cr.Content_Type
                     Dim Status_str As String = cr.Status
                     Dim Status_code As Integer = cr.Status_Code
@@ -522,9 +518,8 @@ Partial Public Class frmCrawl
 
 
                     '' update to db
-                    Dim myconn As New MySql.Data.MySqlClient.MySqlCommand
-                    Dim MyCommand As MySql.Data.MySqlClient.MySqlCommand
-                    '' update content and size, data_protection            
+                    Dim MyCommand As New MySql.Data.MySqlClient.MySqlCommand
+                    '' update content and size, md5sum            
 
 
                     sSql = "UPDATE links SET crawl=1, indexdate=@indexdate, size=@size, md5sum=@md5sum, link_iscontent=@link_iscontent, content_type=@content_type, " _
@@ -532,11 +527,10 @@ Partial Public Class frmCrawl
 
                     ' This command carries only the parameters. The SQL text is passed separately
                     ' to Db_Query_Cmd.
-                    MyCommand = myconn
                     With MyCommand
                         .Parameters.AddWithValue("@indexdate", Now)
                         .Parameters.AddWithValue("@size", _size)
-                        .Parameters.AddWithValue("@md5sum", data_protection)
+                        .Parameters.AddWithValue("@md5sum", md5sum)
                         .Parameters.AddWithValue("@link_iscontent", link_iscontent)
                         .Parameters.AddWithValue("@content_type", content_type)
                         .Parameters.AddWithValue("@status_code", Status_code)
@@ -551,14 +545,14 @@ Partial Public Class frmCrawl
                         ' If the insert collides with an existing key, the stored HTML is kept
                         ' rather than replaced.
                         sSql = "INSERT IGNORE INTO links_html (link_id, site_id, html) VALUES  (@link_id, @site_id, @html) "
-                        myconn = New MySql.Data.MySqlClient.MySqlCommand
-                        With myconn.Parameters
+                        MyCommand = New MySql.Data.MySqlClient.MySqlCommand
+                        With MyCommand.Parameters
                             .AddWithValue("@link_id", Link_id)
                             .AddWithValue("@site_id", Site_ID)
                             .AddWithValue("@html", rValue)
                         End With
 
-                        Db_Query_Cmd(sSql, myconn, "", True, 0)
+                        Db_Query_Cmd(sSql, MyCommand, "", True, 0)
                     End If
 
                 End If
@@ -726,15 +720,15 @@ Partial Public Class frmCrawl
 
     Private Sub Thread_Update_Sites_Info()
         Dim sSql As String = "UPDATE sites SET indexdate=@indexdate WHERE site_id=@site_id "
-        Dim myconn As New MySql.Data.MySqlClient.MySqlCommand
+        Dim MyCommand As New MySql.Data.MySqlClient.MySqlCommand
 
-        With myconn.Parameters
+        With MyCommand.Parameters
             .AddWithValue("@indexdate", Now)
             .AddWithValue("@site_id", Site_ID)
 
         End With
 
-        Db_Query_Cmd(sSql, myconn, "", True, 0)
+        Db_Query_Cmd(sSql, MyCommand, "", True, 0)
 
     End Sub
     Private Sub Local_Save_Links_xPath(Result As String, LinkID As Integer, SiteID As Integer, XPathId As Integer)
@@ -743,8 +737,8 @@ Partial Public Class frmCrawl
         If Result.Length > 0 Then
 
             Dim sSql As String = "INSERT IGNORE INTO links_xpath (site_id, link_id, xpath_id, xpath_result) VALUES  (@site_id, @link_id, @xpath_id, @xpath_result) "
-            Dim myconn As New MySql.Data.MySqlClient.MySqlCommand
-            With myconn.Parameters
+            Dim MyCommand As New MySql.Data.MySqlClient.MySqlCommand
+            With MyCommand.Parameters
                 .AddWithValue("@site_id", SiteID)
                 .AddWithValue("@link_id", LinkID)
                 .AddWithValue("@xpath_id", XPathId)
@@ -752,7 +746,7 @@ Partial Public Class frmCrawl
 
             End With
 
-            Db_Query_Cmd(sSql, myconn, "", True, 0)
+            Db_Query_Cmd(sSql, MyCommand, "", True, 0)
         End If
     End Sub
     Private Function Thread_Save_Crawl(Record As System.Collections.Specialized.NameValueCollection) As Boolean

@@ -519,7 +519,7 @@ Public Class frmNew
     ''' produced.
     ''' </summary>
     Private Function Local_Get_xPath(ByVal html As String, Optional ByVal sDefault As String = "") As String
-        Dim Console As String = ""
+        Dim xPath As String = ""
 
         If html.Length > 0 Then
             Try
@@ -529,12 +529,12 @@ Public Class frmNew
 
                 list_temp = hap.Tag_All_Full(False)
                 For i = 0 To list_temp.GetUpperBound(0)
-                    Console = "//" & list_temp(0, i)
+                    xPath = "//" & list_temp(0, i)
                     For Each attrib As String In paramName
                         If (list_temp(1, i).ToLower.Contains(attrib)) Then
                             ' The value runs from the matched attribute to the next "name=" or the end.
                             Dim temps As String = System.Text.RegularExpressions.Regex.Match(list_temp(1, i), "(?:^| )" & attrib & "(.*?) (?=[^ =]+=|$)").Groups(1).Value.Trim
-                            Console &= "[@" & attrib & """" & temps & """]"
+                            xPath &= "[@" & attrib & """" & temps & """]"
                             Exit For
                         End If
                     Next
@@ -542,14 +542,14 @@ Public Class frmNew
                     ' element itself.
                     Exit For
                 Next
-                If (Console.Length = 0) Then
-                    Console = "//" & sDefault
+                If (xPath.Length = 0) Then
+                    xPath = "//" & sDefault
                 End If
             Catch myerror As Exception
                 ShowError(myerror.ToString, "Local Get xPath")
             End Try
         End If
-        Return Console
+        Return xPath
     End Function
 
     Private Sub wbMain_DocumentCompleted(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles wbMain.DocumentCompleted
@@ -674,7 +674,6 @@ Public Class frmNew
             ' _html is set in wbMain_DocumentCompleted, not by Local_Analize.
             If _html.Length > 0 Then
                 Dim hap As New MyHtmlAgilityPack(_html)
-                Dim rawHTML As String = ""
 
                 ' Comments are removed once on the shared document before any rule is evaluated.
                 hap.Tag_Comment_Remove()

@@ -89,7 +89,7 @@ Public Class frmSetting
             Dim Command As New MySqlCommand(CMD, CurrentConnection)
             Dim Reader As MySqlDataReader = Command.ExecuteReader
             ' Read Data
-            Dim AllDatabase As String() = New String() {"sites",
+            Dim AllTables As String() = New String() {"sites",
                                                         "sites_xpath",
                                                         "settings",
                                                         "unlink",
@@ -99,26 +99,26 @@ Public Class frmSetting
             ' SHOW TABLES names its result column after the database, so the column name is built
             ' from the typed name.
             Dim ShowTablesName As String = "Tables_in_" & Database_Name.Text
-            Dim GetDatabase() As String = {}
+            Dim GetTables() As String = {}
             Dim Count As Integer = 0
             While Reader.Read
                 ' The array grows by one slot for each table row read.
-                ReDim Preserve GetDatabase(Count)
-                GetDatabase(Count) = "" & Reader(ShowTablesName).ToString
+                ReDim Preserve GetTables(Count)
+                GetTables(Count) = "" & Reader(ShowTablesName).ToString
                 Count += 1
             End While
-            ' Every name in AllDatabase must appear. Extra tables in the database are ignored.
-            For Each CheckDatabase As String In AllDatabase
-                Dim FoundDatabase As Boolean = False
-                ' Loop Comparing Database String
-                For Each GetDatabaseItems As String In GetDatabase
-                    If GetDatabaseItems = CheckDatabase Then
-                        FoundDatabase = True
+            ' Every name in AllTables must appear. Extra tables in the database are ignored.
+            For Each CheckTable As String In AllTables
+                Dim FoundTable As Boolean = False
+                ' Loop Comparing Table String
+                For Each GetTablesItem As String In GetTables
+                    If GetTablesItem = CheckTable Then
+                        FoundTable = True
                         Exit For
                     End If
                 Next
-                ' Is not found database?
-                If FoundDatabase = False Then
+                ' Is not found table?
+                If FoundTable = False Then
                     ErrorChecked = False
                     ' The first missing table ends the check with False.
                     Exit For
